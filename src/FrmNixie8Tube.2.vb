@@ -22,6 +22,8 @@ Partial Friend Class FrmNixie8Tube
 	Public WithEvents Button11 As System.Windows.Forms.Button
 	Public WithEvents Button12 As System.Windows.Forms.Button
 	Public WithEvents Button13 As System.Windows.Forms.Button
+	' Form-level variables that the VB6 code used undeclared.
+	Private i, d, h, f, k As Object
 
 #Region "Code originally in Form1.frm"
 	Private Sub Check2_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Check2.CheckStateChanged
@@ -260,6 +262,7 @@ Partial Friend Class FrmNixie8Tube
             FileOpen(1, k, OpenMode.Input)
             ' An empty file is at EOF right away and counts as a file error.
             If EOF(1) Then
+                FileClose(1)
                 Text15.Text = "File Error"
             Else
                 Check3.CheckState = System.Windows.Forms.CheckState.Checked
@@ -270,6 +273,58 @@ Partial Friend Class FrmNixie8Tube
         End If
         ' The name is cleared whether or not the load worked.
         Text14.Text = ""
+	End Sub
+	Private Sub Command38_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command38.Click
+        ' Text15 goes out one character at a time, from position Text17 + 1 to Text16.
+        If Comm1.PortOpen Then
+            Do While Val(Text17.Text) < Val(Text16.Text)
+                Text17.Text = Val(Text17.Text) + 1
+                Comm1.Output = Mid(Text15.Text, Val(Text17.Text), 1)
+            Loop
+        Else
+            MsgBox("Port closed")
+        End If
+        CheckBox2.CheckState = System.Windows.Forms.CheckState.Unchecked
+	End Sub
+	Private Sub Button4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button4.Click
+        If Comm1.PortOpen Then
+            Timer5.Enabled = True
+        Else
+            MsgBox("Port closed")
+        End If
+	End Sub
+	Private Sub Timer5_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer5.Tick
+        ' One item of List2 a tick, from index TextBox1 on.
+        If Comm1.PortOpen And Val(TextBox1.Text) < List2.Items.Count Then
+            Comm1.Output = List2.Items(Val(TextBox1.Text))
+            TextBox1.Text = Val(TextBox1.Text) + 1
+        Else
+            Timer5.Enabled = False
+        End If
+	End Sub
+	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
+        Dim s As String = Comm1.Input
+        If s <> "" Then List1.Items.Add(s)
+	End Sub
+	Private Sub Command33_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command33.Click
+        Dim i As Object, t As String
+        If Check3.CheckState = System.Windows.Forms.CheckState.Unchecked Then Exit Sub
+        ' The line's digits go to tubes 1, 2, 3 ...; a .csv line's commas are dropped.
+        t = Replace(LineInput(1), ",", "")
+        If EOF(1) Then Command44_Click(Command44, New System.EventArgs())
+        List2.Items.Clear()
+        For i = 1 To Len(t)
+            List2.Items.Add("t3" & i & Mid(t, i, 1))
+        Next i
+        TextBox1.Text = 0
+        Button4_Click(Button4, New System.EventArgs())
+	End Sub
+	Private Sub Timer3_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer3.Tick
+        Command33_Click(Command33, New System.EventArgs())
+	End Sub
+	Private Sub Command44_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command44.Click
+        FileClose(1)
+        Check3.CheckState = System.Windows.Forms.CheckState.Unchecked
 	End Sub
 #End Region
 End Class
