@@ -326,5 +326,58 @@ Partial Friend Class FrmNixie8Tube
         FileClose(1)
         Check3.CheckState = System.Windows.Forms.CheckState.Unchecked
 	End Sub
+	Private Sub FrmNixie8Tube_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        Command13_Click(Command13, New System.EventArgs())
+        Command14_Click(Command14, New System.EventArgs())
+        Command15_Click(Command15, New System.EventArgs())
+        File1.Path = My.Application.Info.DirectoryPath
+	End Sub
+	Private Sub Command34_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command34.Click, Command35.Click, Command36.Click, Command37.Click, Command38.Click, Command39.Click, Command40.Click, Command41.Click, Command42.Click, Command43.Click
+        Text3.Text = eventSender.Text
+        Command31_Click(Command31, New System.EventArgs())
+	End Sub
+	Private Sub Button6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button6.Click, Button7.Click, Button8.Click, Button9.Click, Button10.Click, Button11.Click, Button12.Click, Button13.Click
+        Text2.Text = eventSender.Text
+	End Sub
+	Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
+        Dim i As Object
+        Check1.CheckState = System.Windows.Forms.CheckState.Checked
+        Command11_Click(Command11, New System.EventArgs())
+        List2.Items.Clear()
+        For i = 0 To 5
+            List2.Items.Add("t3" & i + 1 & Text5(i).Text)
+        Next i
+        TextBox1.Text = 0
+        Button4_Click(Button4, New System.EventArgs())
+	End Sub
+	Private Sub Button2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button2.Click
+        Dim i, n As Object
+        ' Every tube shows 0, then every tube 1, and so on up to 9: 80 commands.
+        List2.Items.Clear()
+        For n = 0 To 9
+            For i = 1 To 8
+                List2.Items.Add("t3" & i & n)
+            Next i
+        Next n
+        TextBox1.Text = 0
+        Button4_Click(Button4, New System.EventArgs())
+	End Sub
+	Private Sub Button3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button3.Click
+        Timer5.Enabled = False
+	End Sub
+	Private Sub Button5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button5.Click
+        List2.Items.Clear()
+        TextBox1.Text = 0
+	End Sub
+	Private Sub Command45_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command45.Click
+        Me.Close()
+	End Sub
+	Private Sub Label5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Label5.Click
+        If Comm1.PortOpen Then
+            Command3_Click(Command3, New System.EventArgs())
+        Else
+            Command2_Click(Command2, New System.EventArgs())
+        End If
+	End Sub
 #End Region
 End Class
