@@ -32,7 +32,7 @@ Public Class FormTests
         Do Until done() OrElse Now > limit
             Application.DoEvents()
             Threading.Thread.Sleep(10)
-            If Clock.PortOpen Then Heard &= Clock.Input
+            Heard &= Clock.Input
         Loop
         Return done()
     End Function
