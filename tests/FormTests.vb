@@ -135,6 +135,7 @@ Public Class FormTests
             Next
         Next
         Assert.Equal(expected, Hear(320))
+        Assert.True(Until(Function() Not Form.Timer5.Enabled, 1)) ' at the end of List2
     End Sub
 
     <Fact>
