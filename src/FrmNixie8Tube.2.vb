@@ -201,7 +201,7 @@ Partial Friend Class FrmNixie8Tube
         Button4_Click(Button4, New System.EventArgs())
 	End Sub
 	Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
-        Comm1.PortOpen = True
+        If Not Comm1.PortOpen Then Comm1.PortOpen = True
         Timer1.Enabled = True
         List1.Items.Clear()
         Command1.Enabled = True

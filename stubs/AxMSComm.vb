@@ -1,6 +1,6 @@
 ' Stand-in for the MSComm serial ActiveX control (AxMSCommLib.AxMSComm), which cannot be had here (no
 ' COM). It opens the serial device that the COM1 variable names (default /dev/ttyS0) as a stream;
-' the line settings are the system's (stty).
+' the line settings are the system's (stty). Like the control, it refuses to open a port that is open.
 Namespace AxMSCommLib
     Public Class AxMSComm
         Private Reader, Writer As IO.FileStream
@@ -12,6 +12,7 @@ Namespace AxMSCommLib
                 Return Writer IsNot Nothing
             End Get
             Set(ByVal value As Boolean)
+                If value And PortOpen Then Throw New InvalidOperationException("Port already open")
                 If value = PortOpen Then Return
                 If value Then
                     Dim device = If(Environment.GetEnvironmentVariable("COM1"), "/dev/ttyS0")

@@ -162,6 +162,8 @@ Public Class FormTests
     Public Sub Label5OpensThenClosesThePort()
         Press(Form.Label5)
         Assert.True(Form.Comm1.PortOpen)
+        Press(Form.Command2) ' Open again while open leaves it open
+        Assert.True(Form.Comm1.PortOpen)
         Press(Form.Label5)
         Assert.False(Form.Comm1.PortOpen)
     End Sub
