@@ -147,18 +147,18 @@ Partial Friend Class FrmNixie8Tube
         For i = 1 To 31
             Combo6.Items.Add((i))
         Next i
-        ' This assumes the date text is year-first, with month at position 6 and day at position
-        ' 9, as in yyyy-mm-dd.
+        ' The indexes come from the date itself, not from its text, which depends on the system's
+        ' short date format.
         h = Today
         Text8.Text = h
-        ' The year list starts at 2000, so the last two year digits are the index (2031 gives 31).
+        ' The year list starts at 2000, so the year less 2000 is the index (2031 gives 31).
         ' Only years 2000 to 2040 fit.
-        f = Val(Mid(h, 3, 2))
+        f = Year(h) - 2000
         Combo4.SelectedIndex = f
-        ' Month and day lists start at 1, so subtract 1 to get the index (month 03 gives index 2).
-        f = Val(Mid(h, 6, 2)) - 1
+        ' Month and day lists start at 1, so subtract 1 to get the index (month 3 gives index 2).
+        f = Month(h) - 1
         Combo5.SelectedIndex = f
-        f = Val(Mid(h, 9, 2)) - 1
+        f = VB.Day(h) - 1
         Combo6.SelectedIndex = f
 	End Sub
 	Private Sub Command16_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command16.Click

@@ -170,7 +170,16 @@ Public Class FormTests
 
     <Fact>
     Public Sub LoadPutsTodayInTheDateLists()
-        Assert.Equal({Today.Year.ToString(), Today.Month.ToString(), Today.Day.ToString()}, {Form.Combo4.Text, Form.Combo5.Text, Form.Combo6.Text})
+        Dim expected = {Today.Year.ToString(), Today.Month.ToString(), Today.Day.ToString()}
+        Assert.Equal(expected, {Form.Combo4.Text, Form.Combo5.Text, Form.Combo6.Text})
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US") ' month first
+        Try
+            Press(Form.Command15)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal(expected, {Form.Combo4.Text, Form.Combo5.Text, Form.Combo6.Text})
     End Sub
 
     <Fact>
