@@ -257,8 +257,10 @@ Partial Friend Class FrmNixie8Tube
         Command1_Click(Command1, New System.EventArgs())
 	End Sub
 	Private Sub Command32_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command32.Click
-        If Text14.Text <> "" Then
+        If Text14.Text <> "" AndAlso Dir(File1.Path & "\" & Text14.Text) <> "" Then
             k = File1.Path & "\" & Text14.Text
+            ' A file that still plays is stopped first, so file #1 is free.
+            Command44_Click(Command44, New System.EventArgs())
             FileOpen(1, k, OpenMode.Input)
             ' An empty file is at EOF right away and counts as a file error.
             If EOF(1) Then

@@ -85,18 +85,26 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub Command32SaysFileErrorForNoNameAndForAnEmptyFile()
+    Public Sub Command32SaysFileErrorForNoNameAMissingAndAnEmptyFile()
+        Press(Form.Command32)
+        Assert.Equal("File Error", Form.Text15.Text)
+        Form.Text15.Text = ""
+        Form.Text14.Text = "none.csv"
         Press(Form.Command32)
         Assert.Equal("File Error", Form.Text15.Text)
         IO.File.WriteAllText(Folder & "/empty.csv", "")
         IO.File.WriteAllText(Folder & "/one.csv", "7")
+        IO.File.WriteAllText(Folder & "/two.csv", "5" & vbLf & "6")
         Form.File1.Path = Folder
         Form.Text15.Text = ""
         Form.Text14.Text = "empty.csv"
         Press(Form.Command32)
         Assert.Equal("File Error", Form.Text15.Text)
-        ' The empty file was closed again, so the next one opens.
+        ' The empty file was closed again, so the next one opens; a file loaded while another plays
+        ' stops that one first.
         Press(Form.Command2)
+        Form.Text14.Text = "two.csv"
+        Press(Form.Command32)
         Form.Text14.Text = "one.csv"
         Press(Form.Command32)
         Assert.False(Form.Check3.Checked)
