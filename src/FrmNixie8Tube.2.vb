@@ -69,15 +69,17 @@ Partial Friend Class FrmNixie8Tube
         Command38_Click(Command38, New System.EventArgs())
 	End Sub
 	Private Sub Command11_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command11.Click
-        Text4.Text = TimeString
+        ' The time is read once, so every digit comes from the same second.
+        Dim t As String = TimeString
+        Text4.Text = t
         If Check1.CheckState Then
             ' TimeString is "HH:mm:ss", so positions 3 and 6 are skipped to leave out the colons.
-            Text5(0).Text = VB.Mid(TimeString, 1, 1)
-            Text5(1).Text = VB.Mid(TimeString, 2, 1)
-            Text5(2).Text = VB.Mid(TimeString, 4, 1)
-            Text5(3).Text = VB.Mid(TimeString, 5, 1)
-            Text5(4).Text = VB.Mid(TimeString, 7, 1)
-            Text5(5).Text = VB.Mid(TimeString, 8, 1)
+            Text5(0).Text = VB.Mid(t, 1, 1)
+            Text5(1).Text = VB.Mid(t, 2, 1)
+            Text5(2).Text = VB.Mid(t, 4, 1)
+            Text5(3).Text = VB.Mid(t, 5, 1)
+            Text5(4).Text = VB.Mid(t, 7, 1)
+            Text5(5).Text = VB.Mid(t, 8, 1)
         End If
 	End Sub
 	Private Sub Command12_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command12.Click
@@ -130,8 +132,8 @@ Partial Friend Class FrmNixie8Tube
             Combo1.Items.Add((i))
             Combo2.Items.Add((i))
         Next i
-        Combo1.Items.IndexOf(0)
-        Combo2.Items.IndexOf(0)
+        Combo1.SelectedIndex = Combo1.Items.IndexOf(0)
+        Combo2.SelectedIndex = Combo2.Items.IndexOf(0)
 	End Sub
 	Private Sub Command15_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command15.Click
         Dim i As Object
