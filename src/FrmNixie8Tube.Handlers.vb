@@ -33,9 +33,9 @@ Partial Friend Class FrmNixie8Tube
         ' Check2 boxes 0 to 2 form a bit mask where box x adds 2^x, so boxes 0 and 2 checked give
         ' 1 + 4 = 5.
         For x = 0 To 2
-            If Check2(CShort(x)).CheckState Then i = CShort(i + 2 ^ x)
+            If Check2(x).CheckState Then i = i + 2 ^ x
         Next x
-        Text9(1).Text = CStr(i)
+        Text9(1).Text = i
         ' The new mask goes out right away with the other Text9 values through Command19.
         Command19_Click(Command19, New System.EventArgs())
 	End Sub
@@ -63,7 +63,7 @@ Partial Friend Class FrmNixie8Tube
         temp = temp & Text2.Text
         temp = temp & Text3.Text
         Text15.Text = temp
-        Text16.Text = CStr(Len(temp))
+        Text16.Text = Len(temp)
         Text17.Text = 0
         CheckBox2.CheckState = System.Windows.Forms.CheckState.Checked
         Command38_Click(Command38, New System.EventArgs())
@@ -193,7 +193,7 @@ Partial Friend Class FrmNixie8Tube
         List2.Items.Clear()
         For i = 1 To 3
             t = "t7"
-            t = t & CStr(i)
+            t = t & i
             ' Val turns empty or non-numeric text into 0, so something is always sent for each
             ' slot.
             t = t & Val(Text9(i).Text)
