@@ -23,7 +23,7 @@ Partial Friend Class FrmNixie8Tube
 	Public WithEvents Button12 As System.Windows.Forms.Button
 	Public WithEvents Button13 As System.Windows.Forms.Button
 	' Form-level variables that the VB6 code used undeclared.
-	Private i, d, h, f, k As Object
+	Private i, d, h As Object
 
 #Region "Code originally in Form1.frm"
 	Private Sub Check2_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Check2.CheckStateChanged
@@ -155,13 +155,10 @@ Partial Friend Class FrmNixie8Tube
         Text8.Text = h
         ' The year list starts at 2000, so the year less 2000 is the index (2031 gives 31).
         ' Only years 2000 to 2040 fit.
-        f = Year(h) - 2000
-        Combo4.SelectedIndex = f
+        Combo4.SelectedIndex = Year(h) - 2000
         ' Month and day lists start at 1, so subtract 1 to get the index (month 3 gives index 2).
-        f = Month(h) - 1
-        Combo5.SelectedIndex = f
-        f = VB.Day(h) - 1
-        Combo6.SelectedIndex = f
+        Combo5.SelectedIndex = Month(h) - 1
+        Combo6.SelectedIndex = VB.Day(h) - 1
 	End Sub
 	Private Sub Command16_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command16.Click
         Text1.Text = "c"
@@ -260,10 +257,9 @@ Partial Friend Class FrmNixie8Tube
 	End Sub
 	Private Sub Command32_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command32.Click
         If Text14.Text <> "" AndAlso Dir(File1.Path & "\" & Text14.Text) <> "" Then
-            k = File1.Path & "\" & Text14.Text
             ' A file that still plays is stopped first, so file #1 is free.
             Command44_Click(Command44, New System.EventArgs())
-            FileOpen(1, k, OpenMode.Input)
+            FileOpen(1, File1.Path & "\" & Text14.Text, OpenMode.Input)
             ' An empty file is at EOF right away and counts as a file error.
             If EOF(1) Then
                 FileClose(1)
