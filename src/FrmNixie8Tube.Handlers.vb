@@ -22,13 +22,12 @@ Partial Friend Class FrmNixie8Tube
 	Public WithEvents Button11 As System.Windows.Forms.Button
 	Public WithEvents Button12 As System.Windows.Forms.Button
 	Public WithEvents Button13 As System.Windows.Forms.Button
-	' Form-level variables that the VB6 code used undeclared.
-	Private i, d, h As Object
 
 #Region "Code originally in Form1.frm"
 	Private Sub Check2_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Check2.CheckStateChanged
 		Dim Index As Short = Check2.GetIndex(eventSender)
 		Dim x As Object
+		Dim i As Object
 		i = 0
         ' Check2 boxes 0 to 2 form a bit mask where box x adds 2^x, so boxes 0 and 2 checked give
         ' 1 + 4 = 5.
@@ -84,6 +83,7 @@ Partial Friend Class FrmNixie8Tube
 	End Sub
 	Private Sub Command12_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command12.Click
         Dim i As Object, t As String
+        Dim d As String
         Text13.Text = ""
         d = Combo4.Text
         ' Zero-padding keeps Text13 at exactly 8 characters: 4 for year, 2 for month, 2 for day,
@@ -137,6 +137,7 @@ Partial Friend Class FrmNixie8Tube
 	End Sub
 	Private Sub Command15_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command15.Click
         Dim i As Object
+        Dim h As Date
         Combo4.Items.Clear()
         Combo5.Items.Clear()
         Combo6.Items.Clear()
