@@ -146,7 +146,7 @@ Partial Friend Class FrmNixie8Tube
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
     Friend WithEvents Button10 As System.Windows.Forms.Button
 
-    ' The controls that the form's jobs use, each placed by Place at x, y with width w.
+    ' The controls that the form's handlers use, each placed by Place at x, y with width w.
     Private Sub InitializeComponent()
         Dim n As Short
         components = New System.ComponentModel.Container()
